@@ -147,7 +147,7 @@ Public Class ICViewSmry
             diffdays = DateDiff(DateInterval.Day, mcalcdate, Now())
             diffdays = diffdays + 1
             If diffdays > sReportLimitDays Then
-                mcalcdate = Now.AddDays(sReportLimitDays * -1)
+                mcalcdate = Now.AddDays((sReportLimitDays - 1) * -1)
                 MsgBox("Please dont use date beyond { " & Format(mcalcdate, sDTDefaultFMT) & " } ")
                 calcdate.Value = mcalcdate
                 Exit Sub
@@ -207,7 +207,7 @@ Public Class ICViewSmry
             mQuery = mQuery & "sum(abs(isnull(a.qty,0))*isnull(a.drcrsign,0)) as qty,"
         Else
             mQuery = mQuery & "sum((case a.vochtype when 'SLS' then abs(a.qtydsp) "
-            mQuery = mQuery & "when 'CSL' then (a.qtydsp) else abs(isnull(a.qty,0)) end)*a.drcrsign) as qty,"
+            mQuery = mQuery & "when 'CSL' then abs(a.qtydsp) else abs(isnull(a.qty,0)) end)*a.drcrsign) as qty,"
         End If
         ' This is a zero placeholder so the table has a four-decimal rate column for the loop
         ' below to fill.
@@ -377,7 +377,12 @@ Public Class ICViewSmry
             MsgBox("No Data Exist to Export!")
             Exit Sub
         End If
-
+        ' The report that Print shows is saved as an HTML table, which Excel opens as a sheet.
+        Dim dsave As New SaveFileDialog
+        dsave.Filter = "Excel (*.xls)|*.xls"
+        If dsave.ShowDialog() = DialogResult.OK Then
+            System.IO.File.WriteAllText(dsave.FileName, ConvertToHtmlFile())
+        End If
     End Sub
     Private Sub ExitToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem2.Click
         Me.Close()
@@ -399,13 +404,21 @@ Public Class ICViewSmry
         BranchList.ClearSelected()
         For ctrlindx = 0 To BranchList.Items.Count - 1
             BranchList.SelectedItem = ctrlindx
-            ' Only the first character of each entry is compared with sBranCode, taken as a number
-            ' by Val. For example, "01 - MAIN" yields 0.
-            If Val(Microsoft.VisualBasic.Left(UCase(BranchList.Items(ctrlindx).ToString), 1)) = sBranCode Then
+            ' The code before " - " of each entry is compared with sBranCode as a number, as on
+            ' load. For example, "01 - MAIN" yields 1.
+            If Val(Split(BranchList.Items(ctrlindx).ToString, " - ")(0)) = sBranCode Then
                 BranchList.SetItemCheckState(ctrlindx, CheckState.Checked)
             Else
                 BranchList.SetItemCheckState(ctrlindx, CheckState.Unchecked)
             End If
+        Next
+    End Sub
+
+    Private Sub locaall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles locaall.Click, locanone.Click
+        Dim ctrlindx As Integer
+        localist.ClearSelected()
+        For ctrlindx = 0 To localist.Items.Count - 1
+            localist.SetItemCheckState(ctrlindx, IIf(sender Is locaall, CheckState.Checked, CheckState.Unchecked))
         Next
     End Sub
 
@@ -506,11 +519,11 @@ Public Class ICViewSmry
         objBuilder.Append("<td align='left' valign='top' style='border: solid 1px blue;'>")
         objBuilder.Append("Total : ")
         objBuilder.Append("</td>")
-        objBuilder.Append("<td align='left' valign='top' style='border: solid 1px blue;'>")
-        objBuilder.Append("</td>")
 
         objBuilder.Append("<td align='center' valign='top' style='border: solid 1px black;'>")
         objBuilder.Append(tbalqty.Text)
+        objBuilder.Append("</td>")
+        objBuilder.Append("<td align='left' valign='top' style='border: solid 1px blue;'>")
         objBuilder.Append("</td>")
         objBuilder.Append("<td align='right' valign='top' style='border: solid 1px black;'>")
         objBuilder.Append(tbalamnt.Text)

@@ -77,6 +77,21 @@ Public Module Screen
         Return seen
     End Function
 
+    ''' <summary>Types a full path into a save dialog and presses its Save button.</summary>
+    Public Sub SaveAs(ByVal dlg As Form, ByVal file As String)
+        Dim fd = Field(dlg, "owner")
+        CType(Field(fd, "fileNameComboBox"), ComboBox).Text = file
+        CType(Field(fd, "openSaveButton"), Button).PerformClick()
+    End Sub
+
+    Private Function Field(ByVal target As Object, ByVal name As String) As Object
+        Dim t = target.GetType
+        Do While t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance) Is Nothing
+            t = t.BaseType
+        Loop
+        Return t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target)
+    End Function
+
     ''' <summary>Raises a protected On... event method, as the control does on a key or mouse.</summary>
     Public Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
         target.GetType.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType}, Nothing).Invoke(target, {args})

@@ -1,6 +1,9 @@
 Imports System.Linq
 Public Class ShowTests
-    ''' <summary>IT1: 100 in at 15, then 20 sold of which 5 despatched; IT2 sold out; IT3 in branch 10 only; one cancelled row.</summary>
+    ''' <summary>
+    ''' IT1: 100 in at 15, then 20 sold of which 5 despatched; IT2 sold out; IT3 in branch 10
+    ''' only, with a CSL stored with a negative qtydsp; one cancelled row.
+    ''' </summary>
     Private Shared Sub Stock()
         Masters()
         Tran(1, 1, "IT1", "PUR", #1/5/2026#, 100, 0, 15, 1)
@@ -9,6 +12,7 @@ Public Class ShowTests
         Tran(1, 1, "IT2", "PUR", #1/5/2026#, 10, 0, 5, 1)
         Tran(1, 1, "IT2", "SLS", #2/1/2026#, 10, 10, 5, -1)
         Tran(10, 1, "IT3", "PUR", #1/5/2026#, 4, 0, 2.5D, 1)
+        Tran(10, 1, "IT3", "CSL", #2/1/2026#, 1, -1, 2.5D, -1)
     End Sub
 
     <Fact>
@@ -22,8 +26,8 @@ Public Class ShowTests
             frm.RadioButton2.Checked = True
             frm.BranAll.PerformClick()
             frm.cmdShowReport.PerformClick()
-            Assert.Equal({"IT1 95 15 1425", "IT3 4 2.5 10"}, Rows(frm))
-            Assert.Equal(1435, Val(frm.tbalamnt.Text))
+            Assert.Equal({"IT1 95 15 1425", "IT3 3 2.5 7.5"}, Rows(frm))
+            Assert.Equal(1432.5, Val(frm.tbalamnt.Text))
         End Using
     End Sub
 
@@ -38,7 +42,7 @@ Public Class ShowTests
             frm.itemcdfm.Text = ""
             frm.brandcdfm.Text = "B2"
             frm.cmdShowReport.PerformClick()
-            Assert.Equal({"IT3 4 2.5 10"}, Rows(frm))
+            Assert.Equal({"IT3 3 2.5 7.5"}, Rows(frm))
             frm.brandcdfm.Text = ""
             frm.localist.SetItemChecked(1, True)
             frm.cmdShowReport.PerformClick()
@@ -59,8 +63,11 @@ Public Class ShowTests
             Assert.Equal(0, frm.DataGridView1.RowCount)
             frm.BranchList.SetItemChecked(0, True)
             frm.calcdate.Value = Today.AddDays(-40)
-            Assert.StartsWith("Please dont use date beyond", Modal(AddressOf frm.cmdShowReport.PerformClick))
+            Assert.Equal("Please dont use date beyond { " & Format(Today.AddDays(-29), "dd/MMM/yyyy") & " } ", Modal(AddressOf frm.cmdShowReport.PerformClick))
             Assert.Equal(0, frm.DataGridView1.RowCount)
+            Assert.Equal(Today.AddDays(-29), frm.calcdate.Value.Date)
+            Assert.Null(Modal(AddressOf frm.cmdShowReport.PerformClick))
+            Assert.Equal(1, frm.DataGridView1.RowCount)
         End Using
     End Sub
 
@@ -105,6 +112,41 @@ Public Class ShowTests
                   Sub(dlg) ledger = CType(dlg, GridShow).DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Format("{0} {1:0} {2:0} {3:0}", r.Cells("vochtype").Value, r.Cells("qty").Value, r.Cells("amount").Value, r.Cells("balqty").Value)).ToArray)
         End Using
         Assert.Equal({"PUR 100 1500 100", "SLS -20 -300 80"}, ledger)
+    End Sub
+
+    <Fact>
+    Public Sub SelectButtonsCheckTheDefaultBranchAndAllOrNoLocations()
+        Masters()
+        Using frm = Open()
+            frm.BranAll.PerformClick()
+            frm.BranDefault.PerformClick()
+            Assert.Equal({"1 - MAIN"}, frm.BranchList.CheckedItems.Cast(Of Object).Select(Function(x) x.ToString))
+            sBranCode = 10
+            frm.BranDefault.PerformClick()
+            Assert.Equal({"10 - TENTH"}, frm.BranchList.CheckedItems.Cast(Of Object).Select(Function(x) x.ToString))
+            frm.locaall.PerformClick()
+            Assert.Equal(2, frm.localist.CheckedItems.Count)
+            frm.locanone.PerformClick()
+            Assert.Equal(0, frm.localist.CheckedItems.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExportSavesThePrintedReportWithTheTotalsUnderTheirColumns()
+        Stock()
+        Dim file = Folder & "/export.xls"
+        IO.File.Delete(file)
+        Dim totals As String() = Nothing
+        Using frm = Open()
+            Assert.Equal("No Data Exist to Export!", Modal(AddressOf frm.CompanyProfileToolStripMenuItem.PerformClick))
+            frm.cmdShowReport.PerformClick()
+            Modal(AddressOf frm.CompanyProfileToolStripMenuItem.PerformClick, Sub(dlg) SaveAs(dlg, file))
+            totals = {"", "", "", "Total : ", frm.tbalqty.Text, "", frm.tbalamnt.Text}
+        End Using
+        Dim html = IO.File.ReadAllText(file)
+        Assert.Contains(">Widget<", html)
+        Dim cells = Text.RegularExpressions.Regex.Matches(html.Substring(html.LastIndexOf("<tr")), "<td[^>]*>([^<]*)</td>")
+        Assert.Equal(totals, cells.Cast(Of Text.RegularExpressions.Match).Select(Function(m) m.Groups(1).Value))
     End Sub
 
     <Fact>

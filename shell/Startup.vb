@@ -22,7 +22,6 @@ Public Module Startup
         dsnCompStr = cfg("DsnCompStr")
         sYearTag = cfg("YearTag") & ""
         sReportLimitDays = Val(cfg("ReportLimitDays"))
-        mcalcdate = Today
         dtbranches = getdata(dsnCompType, dsnCompStr, "select brancode,brandesc from branch order by brancode")
         snoofbranches = dtbranches.Rows.Count
     End Sub

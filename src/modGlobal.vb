@@ -9,14 +9,14 @@ Public Module modGlobal
     Public sBranCode As Integer
     Public dtbranches As DataTable
     Public snoofbranches As Integer
-    Public dsnCompType As String = "MYSQL"
+    Public dsnCompType As String
     Public dsnCompStr As String
-    Public sYearTag As String = ""
-    Public sReportLimitDays As Integer = 0
+    Public sYearTag As String
+    Public sReportLimitDays As Integer
     Public sDtQuery As String = "yyyy-MM-dd"
     Public sDTDefaultFMT As String = "dd/MMM/yyyy"
     Public mcalcdate As Date = Today
-    Public sbranlist As String = ""
+    Public sbranlist As String
 
     ''' <summary>
     ''' Runs a query and returns its rows. For MYSQL, SQL Server's two-argument isnull( is

@@ -39,6 +39,7 @@ Public Module Screen
         Exec("insert into icitems values ('IT1','Widget','B1','PCS',null),('IT2','Gadget','B1','PCS',null),('IT3','Gizmo','B2','BOX',null)")
         IO.Directory.CreateDirectory(Folder & "/parameters")
         IO.File.Delete(Folder & "/parameters/calcdate.txt")
+        mcalcdate = Today
     End Sub
 
     ''' <summary>Sets the session through the start and shows the screen.</summary>

@@ -200,6 +200,8 @@ Public Class ICViewSmry
         mQuery = mQuery & "c.itemdesc,"
         mQuery = mQuery & "e.branddesc,"
         mQuery = mQuery & "c.pkngunit,"
+        ' The item's branch when all its rows share one, else 0 (all branches), for the ledger.
+        mQuery = mQuery & "case when min(a.brancode)=max(a.brancode) then min(a.brancode) else 0 end as brancode,"
         ' Stock method. "As Per Sales" uses the stored qty for every voucher. The despatch method
         ' uses qtydsp for SLS and CSL vouchers and qty for all others. The direction of each
         ' movement comes from drcrsign.
@@ -278,6 +280,7 @@ Public Class ICViewSmry
         With DataGridView1
             ' These names must match the column aliases in the query above. Renaming an alias
             ' breaks the lookups here.
+            .Columns("brancode").Visible = False
             .Columns("itemcode").Width = 100
             .Columns("itemdesc").Width = 300
             .Columns("branddesc").Width = 100

@@ -105,6 +105,7 @@ Public Class ShowTests
     <Fact>
     Public Sub DoubleClickOpensTheItemLedgerWithTheRunningBalance()
         Stock()
+        Tran(10, 1, "IT1", "PUR", #3/1/2026#, 7, 0, 15, 1)
         Dim ledger As String() = Nothing
         Using frm = Open()
             frm.cmdShowReport.PerformClick()

@@ -40,7 +40,7 @@ Public Class ICViewSmry
     ''' The title carries the file version of this assembly's dll found in sComponentPath. If the
     ''' dll is not there, the version part is blank.
     ''' </summary>
-    Private Sub NActiveList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ICViewSmry_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim tmpFileVersion As String
         Dim tmpAssemblyName As String
         Dim tmpFileInfo As Object
@@ -100,12 +100,12 @@ Public Class ICViewSmry
             localist.Items.Add(dtX.Rows(ctrlCount)("locacode") & " - " & dtX.Rows(ctrlCount)("locadesc"))
         Next
     End Sub
-    Private Sub h_acctcdfm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles h_itemcdfm.Click
+    Private Sub h_itemcdfm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles h_itemcdfm.Click
         ' The value picked from the lookup replaces whatever was typed.
         itemcdfm.Text = HelpShow("itemcode", Me.Name, itemcdfm.Text, "itemcode", sBranCode, "")
         itemcdfm.Focus()
     End Sub
-    Private Sub acctcdfm_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles itemcdfm.KeyDown
+    Private Sub itemcdfm_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles itemcdfm.KeyDown
         If e.KeyCode = Keys.F2 Then
             itemcdfm.Text = HelpShow("itemcode", Me.Name, itemcdfm.Text, "itemcode", sBranCode, "")
             itemcdfm.Focus()
@@ -343,7 +343,7 @@ Public Class ICViewSmry
         End If
     End Sub
 
-    Private Sub NActiveList_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+    Private Sub ICViewSmry_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -375,7 +375,7 @@ Public Class ICViewSmry
             Call ShowSource("ICVIEWLDGR", ekey, elocode)
         End If
     End Sub
-    Private Sub CompanyProfileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompanyProfileToolStripMenuItem.Click
+    Private Sub ExportToExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToExcelToolStripMenuItem.Click
         If DataGridView1.Rows.Count <= 0 Then
             MsgBox("No Data Exist to Export!")
             Exit Sub

@@ -139,9 +139,9 @@ Public Class ShowTests
         IO.File.Delete(file)
         Dim totals As String() = Nothing
         Using frm = Open()
-            Assert.Equal("No Data Exist to Export!", Modal(AddressOf frm.CompanyProfileToolStripMenuItem.PerformClick))
+            Assert.Equal("No Data Exist to Export!", Modal(AddressOf frm.ExportToExcelToolStripMenuItem.PerformClick))
             frm.cmdShowReport.PerformClick()
-            Modal(AddressOf frm.CompanyProfileToolStripMenuItem.PerformClick, Sub(dlg) SaveAs(dlg, file))
+            Modal(AddressOf frm.ExportToExcelToolStripMenuItem.PerformClick, Sub(dlg) SaveAs(dlg, file))
             totals = {"", "", "", "Total : ", frm.tbalqty.Text, "", frm.tbalamnt.Text}
         End Using
         Dim html = IO.File.ReadAllText(file)

@@ -123,14 +123,14 @@ Public Class ICViewSmry
     End Sub
     Private Sub cmdShowReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShowReport.Click
         Dim mlocalist As String
-        Dim dsth As Object
+        Dim checkeditem As Object
         Dim arrbranchitems() As String
         Dim arrbranch As String
         Dim arrlocaitems() As String
         Dim arrloca As String
         Dim branchinstance As String
         Dim locainstance As String
-        Dim dgvrows As DataRow
+        Dim dtrow As DataRow
         Dim diffdays As Integer = 0
 
         ' The chosen date is saved so the next load of this screen starts from it. A failed write
@@ -157,11 +157,11 @@ Public Class ICViewSmry
         ' Only the text before the first "-" of each checked entry is kept, with its trailing
         ' space and no quotes. For example, "01 - MAIN" and "02 - EAST" give "01 ,02 ". The list
         ' is placed unquoted inside IN(...), so branch codes are matched as numeric literals.
-        For Each dsth In BranchList.CheckedItems
+        For Each checkeditem In BranchList.CheckedItems
             If Len(Trim(sbranlist)) <> 0 Then
                 sbranlist = sbranlist & ","
             End If
-            branchinstance = UCase(dsth.ToString)
+            branchinstance = UCase(checkeditem.ToString)
             arrbranchitems = branchinstance.Split(New String() {"-"}, _
             StringSplitOptions.RemoveEmptyEntries)
             For Each arrbranch In arrbranchitems
@@ -177,11 +177,11 @@ Public Class ICViewSmry
         mlocalist = ""
         ' Locations are built the same way as branches. If no location is checked, mlocalist stays
         ' empty and the query has no location filter, so all locations are included.
-        For Each dsth In localist.CheckedItems
+        For Each checkeditem In localist.CheckedItems
             If Len(Trim(mlocalist)) <> 0 Then
                 mlocalist = mlocalist & ","
             End If
-            locainstance = UCase(dsth.ToString)
+            locainstance = UCase(checkeditem.ToString)
             arrlocaitems = locainstance.Split(New String() {"-"}, _
             StringSplitOptions.RemoveEmptyEntries)
             For Each arrloca In arrlocaitems
@@ -261,8 +261,8 @@ Public Class ICViewSmry
         ' The rate is filled in after the fetch from the signed totals. For example, an amount of
         ' 1500 over a qty of 100 gives 15. A negative amount over a negative qty also gives a
         ' positive rate.
-        For Each dgvrows In dtTable.Rows
-            dgvrows.Item("rate") = calcDiv(Val(dgvrows.Item("amount")), Val(dgvrows.Item("qty")))
+        For Each dtrow In dtTable.Rows
+            dtrow.Item("rate") = calcDiv(Val(dtrow.Item("amount")), Val(dtrow.Item("qty")))
         Next
         ' AcceptChanges keeps the rate edits from marking rows as modified.
         dtTable.AcceptChanges()
@@ -362,17 +362,17 @@ Public Class ICViewSmry
         If e.RowIndex < 0 Then
             Exit Sub
         End If
-        Dim elocode As Integer = 0
+        Dim ebrancode As Integer = 0
         Dim ekey As String = ""
         On Error Resume Next
         With DataGridView1
-            elocode = .Rows(e.RowIndex).Cells("brancode").Value
+            ebrancode = .Rows(e.RowIndex).Cells("brancode").Value
             ekey = .Rows(e.RowIndex).Cells("itemcode").Value
         End With
         On Error GoTo 0
         ' The ledger opens only when an item code was read from the row.
         If Len(Trim(ekey)) > 0 Then
-            Call ShowSource("ICVIEWLDGR", ekey, elocode)
+            Call ShowSource("ICVIEWLDGR", ekey, ebrancode)
         End If
     End Sub
     Private Sub ExportToExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToExcelToolStripMenuItem.Click

@@ -83,9 +83,9 @@ Public Module modGlobal
         mQuery = mQuery & "where (a.iscancel is null or a.iscancel<=0) and a.stcktran>=1 and a.itemcode=@itemcode "
         mQuery = mQuery & "and (@brancode=0 or a.brancode=@brancode) order by a.vochdate"
         dtX = getdata(dsnCompType, dsnCompStr, mQuery, New MySqlParameter("@itemcode", key), New MySqlParameter("@brancode", branch))
-        For Each dgvrows As DataRow In dtX.Rows
-            balqty = balqty + Val(dgvrows.Item("qty"))
-            dgvrows.Item("balqty") = balqty
+        For Each dtrow As DataRow In dtX.Rows
+            balqty = balqty + Val(dtrow.Item("qty"))
+            dtrow.Item("balqty") = balqty
         Next
         dtX.AcceptChanges()
         Using dshow As New GridShow("Item Ledger : " & key, dtX, "")

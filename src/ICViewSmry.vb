@@ -18,7 +18,7 @@ Public Class ICViewSmry
         Dim keyCode As Keys = CType(msg.WParam.ToInt32, Keys)
         Select Case keyCode
             Case Keys.Enter
-                Dim cntlName As String = Me.ActiveControl.GetType.Name.Trim.ToString.ToUpper
+                Dim cntlName As String = Me.ActiveControl.GetType.Name.Trim.ToUpper
                 If cntlName = "TextBox".ToUpper Then
                     SendKeys.Send("{tab}")
                     Return True
@@ -143,7 +143,6 @@ Public Class ICViewSmry
         ' date 29 days back gives 30 and passes; a date 30 days back gives 31 and is refused. A
         ' limit of 0 turns the check off.
         If sReportLimitDays <> 0 Then
-            diffdays = 0
             diffdays = DateDiff(DateInterval.Day, mcalcdate, Now())
             diffdays = diffdays + 1
             If diffdays > sReportLimitDays Then
@@ -255,7 +254,6 @@ Public Class ICViewSmry
         End If
         mQuery = mQuery & "order by a.itemcode "
 
-        dtTable = New DataTable("RptTable")
         dtTable = getdata(dsnCompType, dsnCompStr, mQuery)
 
         ' The rate is filled in after the fetch from the signed totals. For example, an amount of
@@ -330,7 +328,6 @@ Public Class ICViewSmry
             MsgBox("Data not exist for selected criteria")
         Else
             Me.Cursor = Cursors.Default
-            stbl = ""
             stbl = ConvertToHtmlFile()
             Me.Cursor = Cursors.Default
 
@@ -440,9 +437,7 @@ Public Class ICViewSmry
     ''' boxes, so they match the last Show.
     ''' </summary>
     Private Function ConvertToHtmlFile() As String
-        Dim sresult As String = ""
         Dim objBuilder As New System.Text.StringBuilder
-        Dim collist, collistdata As String
         objBuilder.Append("<html xmlns='http://www.w3.org/1999/xhtml'>")
         objBuilder.Append("<head>")
         objBuilder.Append("<title>")
@@ -459,10 +454,6 @@ Public Class ICViewSmry
         objBuilder.Append("<center><h3>Inventory Valuation Summary</center></h3>")
         objBuilder.Append("<center><h3>As On Dated : " & Format(calcdate.Value, sDTDefaultFMT) & "</center></h3>")
         objBuilder.Append("<br />")
-        collist = ""
-        collist = "ROWID,ITEMCODE,ITEMDESC,BRANDDESC,PKNGUNIT,QTY,RATE,AMOUNT"
-        collistdata = ""
-        collistdata = "ROWID,QTY,RATE,AMOUNT"
         objBuilder.Append("<p class='ex1'>")
         objBuilder.Append("<table width='100%' align='center' border='1px' cellpadding='5' cellspacing='0' ")
         objBuilder.Append("style='border: solid 1px blue; font-size: x-small;'>")
@@ -536,8 +527,7 @@ Public Class ICViewSmry
         objBuilder.Append("</p>")
         objBuilder.Append("</body>")
         objBuilder.Append("</html>")
-        sresult = objBuilder.ToString
-        Return sresult
+        Return objBuilder.ToString
     End Function
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
 
